@@ -1,0 +1,56 @@
+Partial Class mouselistmoderator
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnAssignGenotype As Button
+    Friend WithEvents BtnAssignProcedure As Button
+    Friend WithEvents CMSLicense As ContextMenuStrip
+    Friend WithEvents CMSLicenseEdit As ToolStripMenuItem
+    Friend WithEvents CMSLicenseDelete As ToolStripMenuItem
+    Friend WithEvents CMSSubprojectEdit As ToolStripMenuItem
+    Friend WithEvents CMSSubprojectDelete As ToolStripMenuItem
+    Friend WithEvents CMSSubproject As ContextMenuStrip
+    Friend WithEvents CMSProcedure As ContextMenuStrip
+    Friend WithEvents CMSProcedureRemove As ToolStripMenuItem
+    Friend WithEvents CMSGenotype As ContextMenuStrip
+    Friend WithEvents CMSGenotypeRemove As ToolStripMenuItem
+    Friend WithEvents CMSAllProcedures As ContextMenuStrip
+    Friend WithEvents CMSAllProceduresEdit As ToolStripMenuItem
+    Friend WithEvents CMSAllProceduresDelete As ToolStripMenuItem
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents CMSAllGenotypes As ContextMenuStrip
+    Friend WithEvents CMSAllGenotypesEdit As ToolStripMenuItem
+    Friend WithEvents CMSAllGenotypesDelete As ToolStripMenuItem
+    Friend WithEvents DGShowAnasthesiaAnalgesia As DataGridView
+    Friend WithEvents CMSAnasthesia As ContextMenuStrip
+    Friend WithEvents CMSAnasthesiaEdit As ToolStripMenuItem
+    Friend WithEvents CMSAnasthesiaDelete As ToolStripMenuItem
+    Friend WithEvents CMSAnalgesia As ContextMenuStrip
+    Friend WithEvents CMSAnalgesiaEdit As ToolStripMenuItem
+    Friend WithEvents CMSAnalgesiaDelete As ToolStripMenuItem
+    Friend WithEvents TxtBShowAnasthesia As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents TxtBShowAnalgesia As TextBox
+    Friend WithEvents RadioButtonWithoutSignature As RadioButton
+    Friend WithEvents RadioButtonWithSignature As RadioButton
+    Friend WithEvents BtnNewSignature As Button
+    Friend WithEvents TxtBSignature As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents DGMice As DataGridView
+    Friend WithEvents Label12 As Label
+    Friend WithEvents TxtBShowMSubproject As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents TxtBChosenLicense As TextBox
+    Friend WithEvents CMSSubprojectLoadMice As ToolStripMenuItem
+    Friend WithEvents CMSLicenseLoadMice As ToolStripMenuItem
+    Friend WithEvents BtnGenerateReport As Button
+    Friend WithEvents BtnLoadDB As Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents BtnEditUser As Button
+    Friend WithEvents BtnNewUser As Button
+    Friend WithEvents TxtBUser As TextBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents DGUsers As DataGridView
+    Friend WithEvents CMSUser As ContextMenuStrip
+End Class
