@@ -105,7 +105,7 @@ Partial Public Class mouselistmoderator
         Else
             Try
                 Dim row As DataGridViewRow
-                For Each row In DGProceduresAll.SelectedRows
+                For Each row In DGCumulativeCriteria.SelectedRows
                     If (row.Selected = True) Then
                         WriteDB("UPDATE license SET cumulative_id = " & CumCritIDRam & " WHERE license.id = " & LicenseIDRam)
                     End If
