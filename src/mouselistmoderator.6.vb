@@ -346,8 +346,13 @@ Partial Public Class mouselistmoderator
         wsSS.Column(startingColumnProcs).Width = 0.12
 
         wb.SaveAs(strPath)
-        ' Opens the application folder through the shell, not the workbook itself.
-        System.Diagnostics.Process.Start(strPathMl)
+        ' Opens the application folder through the shell, not the workbook itself. Mono's shell
+        ' cannot open a folder, so on Linux it is handed to the desktop's folder opener.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", Application.StartupPath)
+        Else
+            System.Diagnostics.Process.Start(strPathMl)
+        End If
 
         dt = Nothing
 
