@@ -241,8 +241,9 @@ Partial Public Class mouselistmoderator
         TxtBCumIncontinence.Text = CumIncontinenceRam
         TxtBCumBehaviorDays.Text = CumBehaviorDaysRam
         TxtBCumBehavior.Text = CumBehaviorRam
-        ' LicenseIDRam is deliberately kept; the UPDATE's WHERE clause needs it until the edit is
-        ' saved.
+        ' The UPDATE's WHERE clause reads this copy, which a later click on another row leaves as
+        ' it is.
+        EditLicenseIDRam = LicenseIDRam
         LicenseNumberRam = Nothing
         CritMotoricScoreRam = Nothing
         CritWeightRam = Nothing
@@ -343,7 +344,7 @@ Partial Public Class mouselistmoderator
                                                         Else
 
                                                             ' Every field is rewritten for the row in
-                                                            ' LicenseIDRam, which must have been set by a
+                                                            ' EditLicenseIDRam, which is set by a
                                                             ' right-click and the edit menu first. The motor
                                                             ' scores get the same comma-to-point conversion as
                                                             ' on insert.
@@ -353,7 +354,7 @@ Partial Public Class mouselistmoderator
                                                                     & " cumWeightDay='" & SqlText(TxtBCumWeightDays.Text) & "', cumWeight='" & SqlText(TxtBCumWeight.Text) _
                                                                     & "', cumIncontinenceDay='" & SqlText(TxtBCumIncontinenceDays.Text) & "', cumIncontinence='" & SqlText(TxtBCumIncontinence.Text) _
                                                                     & "', cumBehaviorDay='" & SqlText(TxtBCumBehaviorDays.Text) & "', cumBehavior='" & SqlText(TxtBCumBehavior.Text) _
-                                                                    & "' WHERE license.id='" & LicenseIDRam & "'")
+                                                                    & "' WHERE license.id='" & EditLicenseIDRam & "'")
                                                             TxtBLicenseName.Clear()
                                                             TxtBCritMotoricScore.Clear()
                                                             TxtBCritWeight.Clear()
@@ -472,19 +473,20 @@ Partial Public Class mouselistmoderator
     End Sub
 
     ''' <summary>
-    ''' UserRam is cleared but UserIDRam is kept for the UPDATE's WHERE clause.
+    ''' UserRam is cleared and UserIDRam copied for the UPDATE's WHERE clause.
     ''' </summary>
     Private Sub CMSUserEdit_Click(sender As Object, e As EventArgs) Handles CMSUserEdit.Click
 
         BtnEditUser.Enabled = True
         BtnNewUser.Enabled = False
         TxtBUser.Text = UserRam
+        EditUserIDRam = UserIDRam
         UserRam = Nothing
 
     End Sub
 
     ''' <summary>
-    ''' Updates the row in UserIDRam, which must come from a prior click in the user grid.
+    ''' Updates the row in EditUserIDRam, copied when the edit menu was chosen.
     ''' </summary>
     Private Sub BtnEditUser_Click(sender As Object, e As EventArgs) Handles BtnEditUser.Click
 
@@ -494,7 +496,7 @@ Partial Public Class mouselistmoderator
 
         Else
 
-            WriteDB("UPDATE user SET name = '" & SqlText(TxtBUser.Text) & "' WHERE user.id = " & UserIDRam)
+            WriteDB("UPDATE user SET name = '" & SqlText(TxtBUser.Text) & "' WHERE user.id = " & EditUserIDRam)
             TxtBUser.Clear()
             BtnEditUser.Enabled = False
             BtnNewUser.Enabled = True

@@ -65,6 +65,12 @@ Partial Public Class mouselistmoderator
     Private AnasthesiaIDRam As Integer
     Private UserIDRam As Integer
     Private TerminationIDRam As Integer
+    ''' <summary>
+    ''' The license and user ids copied by the edit menus, so a click on another row before Update
+    ''' does not change which row is saved.
+    ''' </summary>
+    Private EditLicenseIDRam As Integer
+    Private EditUserIDRam As Integer
 
     ''' <summary>
     ''' DB_Path_Input and DB_Path are kept as two separate fields, so setting one does not set the

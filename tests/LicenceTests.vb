@@ -69,6 +69,8 @@ Public Class LicenceTests
             For Each b In Boxes(s.Form)
                 Session.Type(b.Box, b.Value)
             Next
+            ' Looking at another licence before Update still saves the one being edited.
+            Session.Press(s.Form.DGLicense, 0)
             s.Form.BtnEditLicense.PerformClick()
             Assert.Equal({"L-9", "2.5", "20", "2", "3", "1.5", "4", "15", "5", "1", "6", "2", "7"}, s.Query(Row & " AND id = 2").Rows(0).ItemArray.Select(Function(v) v.ToString))
             Assert.Equal({"L-1", "L-9"}, s.Column(s.Form.DGLicense, "licenseNumber"))

@@ -3,18 +3,22 @@ Public Class ReferenceTests
     <Fact>
     Public Sub Users_are_added_renamed_and_deleted()
         Using s As New Session()
-            s.Form.TxtBUser.Text = "Anna"
-            s.Form.BtnNewUser.PerformClick()
+            For Each name In {"Anna", "Ben"}
+                s.Form.TxtBUser.Text = name
+                s.Form.BtnNewUser.PerformClick()
+            Next
             Session.Press(s.Form.DGUsers, 0, MouseButtons.Right)
             Assert.Equal("Anna", s.Form.TxtBReportChosenUser.Text)
             s.Form.CMSUserEdit.PerformClick()
             s.Form.TxtBUser.Text = "Anna B"
+            ' Clicking another user before Update still renames the one being edited.
+            Session.Press(s.Form.DGUsers, 1)
             s.Form.BtnEditUser.PerformClick()
-            Assert.Equal({"Anna B"}, s.Column(s.Form.DGUsers, "name"))
+            Assert.Equal({"Anna B", "Ben"}, s.Column(s.Form.DGUsers, "name"))
             Session.Press(s.Form.DGUsers, 0, MouseButtons.Right)
             s.Form.CMSUserDelete.PerformClick()
-            Assert.Equal("0", s.Scalar("SELECT count(*) FROM user"))
-            Assert.Empty(s.Column(s.Form.DGUsers, "name"))
+            Assert.Equal("1", s.Scalar("SELECT count(*) FROM user"))
+            Assert.Equal({"Ben"}, s.Column(s.Form.DGUsers, "name"))
         End Using
     End Sub
 
