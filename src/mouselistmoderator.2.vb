@@ -214,13 +214,12 @@ Partial Public Class mouselistmoderator
         Dim miceDT As New DataTable
         If RadioButtonWithoutSignature.Checked Then
 
-            ' Unlike LoadMiceLicense, this is an inner join with termination. Only mice whose
-            ' termination_id matches a termination row are listed here.
-            miceDT = ReadDB("select mouse.signature, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, subproject.subproject, mouse.dateOfDeath, termination.termination from mouse JOIN genotype JOIN subproject JOIN license JOIN termination ON mouse.genotype_id = genotype.id And mouse.subproject_id = subproject.id And subproject.license_id = license.id And mouse.termination_id = termination.id WHERE license.id = " & LicID & " AND subproject.id = " & SubID & " AND mouse.signature IS NULL order by subproject.subproject")
+            ' As in LoadMiceLicense, the LEFT JOIN keeps mice that are not yet terminated.
+            miceDT = ReadDB("select mouse.signature, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, subproject.subproject, mouse.dateOfDeath, termination.termination from mouse JOIN genotype JOIN subproject JOIN license ON mouse.genotype_id = genotype.id And mouse.subproject_id = subproject.id And subproject.license_id = license.id LEFT JOIN termination ON mouse.termination_id = termination.id WHERE license.id = " & LicID & " AND subproject.id = " & SubID & " AND mouse.signature IS NULL order by subproject.subproject")
 
         ElseIf RadioButtonWithSignature.Checked Then
 
-            miceDT = ReadDB("select mouse.signature, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, subproject.subproject, mouse.dateOfDeath, termination.termination from mouse JOIN genotype JOIN subproject JOIN license JOIN termination ON mouse.genotype_id = genotype.id And mouse.subproject_id = subproject.id And subproject.license_id = license.id And mouse.termination_id = termination.id WHERE license.id = " & LicID & " AND subproject.id = " & SubID & " AND mouse.signature IS NOT NULL order by subproject.subproject")
+            miceDT = ReadDB("select mouse.signature, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, subproject.subproject, mouse.dateOfDeath, termination.termination from mouse JOIN genotype JOIN subproject JOIN license ON mouse.genotype_id = genotype.id And mouse.subproject_id = subproject.id And subproject.license_id = license.id LEFT JOIN termination ON mouse.termination_id = termination.id WHERE license.id = " & LicID & " AND subproject.id = " & SubID & " AND mouse.signature IS NOT NULL order by subproject.subproject")
 
         End If
 

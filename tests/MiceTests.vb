@@ -27,6 +27,11 @@ Public Class MiceTests
             s.Form.RadioButtonWithSignature.Checked = True
             s.Form.CMSSubprojectLoadMice.PerformClick()
             Assert.Equal({"2"}, s.Column(s.Form.DGMice, "mouseAutoID"))
+            ' A mouse not yet terminated is listed too.
+            s.Form.RadioButtonWithoutSignature.Checked = True
+            Session.Press(s.Form.DGSubproject, 1, MouseButtons.Right)
+            s.Form.CMSSubprojectLoadMice.PerformClick()
+            Assert.Equal({"3"}, s.Column(s.Form.DGMice, "mouseAutoID"))
         End Using
     End Sub
 
