@@ -101,6 +101,7 @@ Partial Public Class mouselistmoderator
         Dim licenseDT As New DataTable
         licenseDT = ReadDB("Select * from license")
         DGLicense.DataSource = licenseDT
+        If licenseDT.Columns.Count = 0 Then Exit Sub
         ' Assumes the license table has every column named here. Columns(name) returns Nothing for
         ' a missing column, and setting AutoSizeMode on it throws.
         DGLicense.Columns("id").AutoSizeMode = DataGridViewAutoSizeColumnMode.DisplayedCells
@@ -130,6 +131,7 @@ Partial Public Class mouselistmoderator
         Dim genotypesDT As New DataTable
         genotypesDT = ReadDB("Select * from genotype")
         DGGenotypesAll.DataSource = genotypesDT
+        If genotypesDT.Columns.Count = 0 Then Exit Sub
         DGGenotypesAll.Columns("id").Width = 30
 
     End Sub
@@ -138,6 +140,7 @@ Partial Public Class mouselistmoderator
         Dim usersDT As New DataTable
         usersDT = ReadDB("Select * from user")
         DGUsers.DataSource = usersDT
+        If usersDT.Columns.Count = 0 Then Exit Sub
         DGUsers.Columns("id").Width = 30
 
     End Sub
@@ -147,6 +150,7 @@ Partial Public Class mouselistmoderator
         Dim cumulativeCriteriaDT As New DataTable
         cumulativeCriteriaDT = ReadDB("Select * from cumulative")
         DGCumulativeCriteria.DataSource = cumulativeCriteriaDT
+        If cumulativeCriteriaDT.Columns.Count = 0 Then Exit Sub
         DGCumulativeCriteria.Columns("id").Width = 30
 
     End Sub
@@ -158,6 +162,7 @@ Partial Public Class mouselistmoderator
         ' the database's own row order.
         proceduresDT = ReadDB("select procedureType.id, procedureType.procedure from procedureType order by procedureType.id")
         DGProceduresAll.DataSource = proceduresDT
+        If proceduresDT.Columns.Count = 0 Then Exit Sub
         DGProceduresAll.Columns("id").Width = 30
 
     End Sub
@@ -167,6 +172,7 @@ Partial Public Class mouselistmoderator
         Dim analgesiaDT As New DataTable
         analgesiaDT = ReadDB("select * from postsurgeryAnalgesia")
         DGAnalgesiasAll.DataSource = analgesiaDT
+        If analgesiaDT.Columns.Count = 0 Then Exit Sub
         DGAnalgesiasAll.Columns("id").Width = 30
 
     End Sub
@@ -176,6 +182,7 @@ Partial Public Class mouselistmoderator
         Dim anasthesiaDT As New DataTable
         anasthesiaDT = ReadDB("select * from anasthesiaType")
         DGAnasthesiasAll.DataSource = anasthesiaDT
+        If anasthesiaDT.Columns.Count = 0 Then Exit Sub
         DGAnasthesiasAll.Columns("id").Width = 30
 
     End Sub
@@ -185,6 +192,7 @@ Partial Public Class mouselistmoderator
         Dim terminationDT As New DataTable
         terminationDT = ReadDB("SELECT * FROM termination")
         DGTermination.DataSource = terminationDT
+        If terminationDT.Columns.Count = 0 Then Exit Sub
         DGTermination.Columns("id").Width = 30
 
     End Sub
@@ -232,6 +240,7 @@ Partial Public Class mouselistmoderator
         Dim subprojectsDT As New DataTable
         subprojectsDT = ReadDB("select subproject.id, subproject.subproject, subproject.MaxMiceNumber from subproject join license on subproject.license_id = license.id where license.id = " & LicID)
         DGSubproject.DataSource = subprojectsDT
+        If subprojectsDT.Columns.Count = 0 Then Exit Sub
         DGSubproject.Columns("id").Width = 30
 
     End Sub
@@ -285,6 +294,7 @@ Partial Public Class mouselistmoderator
         DGProcedure.DataSource = proceduresDT
         ' Shows the subproject name so it is clear which subproject the procedure grid belongs to.
         TxtBShowPSubproject.Text = SubName
+        If proceduresDT.Columns.Count = 0 Then Exit Sub
         DGProcedure.Columns("id").Width = 30
 
     End Sub
@@ -296,6 +306,7 @@ Partial Public Class mouselistmoderator
         DGGenotype.DataSource = genotypesDT
         ' Shows the subproject name next to the genotype grid for the same reason.
         TxtBShowGSubproject.Text = SubName
+        If genotypesDT.Columns.Count = 0 Then Exit Sub
         DGGenotype.Columns("id").Width = 30
 
     End Sub

@@ -370,8 +370,9 @@ Partial Public Class mouselistmoderator
             ' deleted returns no row and this grid shows nothing.
             dt = ReadDB("SELECT procedureType.id, postsurgeryAnalgesia.analgesia, anasthesiaType.anasthesia from procedureType JOIN anasthesiaType JOIN postsurgeryAnalgesia ON procedureType.anasthesiaType_id = anasthesiaType.id AND procedureType.postsurgeryAnalgesia_id = postsurgeryAnalgesia.id WHERE procedureType.id = " & ProcedureIDRam)
             DGShowAnasthesiaAnalgesia.DataSource = dt
-            ' The query always returns an id column, even with no rows, so this column lookup
-            ' finds it.
+            ' A query that ran returns an id column, even with no rows, so this column lookup
+            ' finds it. A failed one returns no columns.
+            If dt.Columns.Count = 0 Then Exit Sub
             DGShowAnasthesiaAnalgesia.Columns("id").Width = 30
         End If
     End Sub

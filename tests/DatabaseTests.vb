@@ -13,4 +13,13 @@ Public Class DatabaseTests
             Assert.Equal({"Perfusion"}, s.Column(s.Form.DGTermination, "termination"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub A_missing_table_is_reported_and_the_other_grids_still_load()
+        Using s As New Session(Session.Mice & "DROP TABLE genotype;")
+            Assert.Equal({"SQL logic error" & vbLf & "no such table: genotype"}, s.Messages)
+            Assert.Empty(s.Form.DGGenotypesAll.Columns)
+            Assert.Equal({"Perfusion"}, s.Column(s.Form.DGTermination, "termination"))
+        End Using
+    End Sub
 End Class
