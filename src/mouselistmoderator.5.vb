@@ -200,12 +200,13 @@ Partial Public Class mouselistmoderator
         Dim rowcount As Integer
         Dim endofdt As Boolean
         rowcount = 0
-        endofdt = False
-        Do
+        ' An empty table, for a licence or user without mice, skips the loop.
+        endofdt = GenScoreSheetMiceLicenseDT.Rows.Count = 0
+        Do Until endofdt = True
             If rowcount = 0 Then
-                ' The table must hold at least one row here, because Rows(0) is read without a
-                ' check. With rows sorted, a blank row goes in before each row whose date differs
-                ' from the one before it.
+                ' The loop runs only when the table holds a row, so Rows(0) exists. With rows
+                ' sorted, a blank row goes in before each row whose date differs from the one
+                ' before it.
                 lastvalue = GenScoreSheetMiceLicenseDT.Rows(rowcount).Item("dateOfProcedure").ToString
             Else
                 If GenScoreSheetMiceLicenseDT.Rows(rowcount).Item("dateOfProcedure").ToString <> lastvalue Then
@@ -227,7 +228,7 @@ Partial Public Class mouselistmoderator
                 endofdt = True
             End Try
             rowcount += 1
-        Loop Until endofdt = True
+        Loop
         Return GenScoreSheetMiceLicenseDT
     End Function
     Private Function GenScoreSheetMiceUser(LicID As Integer, UsID As Integer)
@@ -251,8 +252,9 @@ Partial Public Class mouselistmoderator
         Dim rowcount As Integer
         Dim endofdt As Boolean
         rowcount = 0
-        endofdt = False
-        Do
+        ' An empty table, for a licence or user without mice, skips the loop.
+        endofdt = GenScoreSheetMiceUserDT.Rows.Count = 0
+        Do Until endofdt = True
             If rowcount = 0 Then
                 ' This is the same grouping as the license score sheet, limited to one user's
                 ' mice.
@@ -271,7 +273,7 @@ Partial Public Class mouselistmoderator
                 endofdt = True
             End Try
             rowcount += 1
-        Loop Until endofdt = True
+        Loop
         Return GenScoreSheetMiceUserDT
     End Function
     Private Function GenRepSS(LicID As Integer, MouseAutoID As Integer)

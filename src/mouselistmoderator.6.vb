@@ -308,7 +308,7 @@ Partial Public Class mouselistmoderator
 
                 Next
 
-                If cMaxRowsSS < i Then
+                If cMaxRowsSS < i + 1 Then
                     ' Stores one past the index of the last mouse with scores, so the filling loop
                     ' below reaches that mouse's score row (i+8).
                     cMaxRowsSS = i + 1
@@ -329,10 +329,12 @@ Partial Public Class mouselistmoderator
             Next
         Next
 
-        'Apply Borders to Table
-        Dim tableRNG = wsMl.Range(7, 1, cMaxUse + 7, startingColumnProcs + 6 + (cMaxProcs * 7))
-        tableRNG.Style.Border.InsideBorder = XLBorderStyleValues.Thin
-        tableRNG.Style.Border.OutsideBorder = XLBorderStyleValues.Thin
+        'Apply Borders to Table, if it has a mouse
+        If cMaxUse >= 0 Then
+            Dim tableRNG = wsMl.Range(7, 1, cMaxUse + 7, startingColumnProcs + 6 + (cMaxProcs * 7))
+            tableRNG.Style.Border.InsideBorder = XLBorderStyleValues.Thin
+            tableRNG.Style.Border.OutsideBorder = XLBorderStyleValues.Thin
+        End If
 
         ' Only the info columns are fitted here, because fitting the separator columns would undo
         ' their 0.12 width.

@@ -19,6 +19,13 @@ Public Class ReportTests
                 Session.Press(s.Form.DGUsers, 0)
                 s.Form.ChBRUser.Checked = True
                 s.Form.BtnGenerateReport.PerformClick()
+                ' A user, and then a licence, without mice.
+                s.Exec("DELETE FROM mouse WHERE mouseAutoID = 4")
+                Session.Press(s.Form.DGLicense, 1)
+                Session.Press(s.Form.DGUsers, 1)
+                s.Form.BtnGenerateReport.PerformClick()
+                s.Form.ChBRUser.Checked = False
+                s.Form.BtnGenerateReport.PerformClick()
             Finally
                 Environment.SetEnvironmentVariable("PATH", search)
             End Try
@@ -48,7 +55,11 @@ Public Class ReportTests
                           "|||||||||2026-02-06|x",
                           "SP-B|3|M3|E2|2026-01-02|WT||2026-02-05||0/0/0/25|x"},
                          Sheet("L-1_Anna.xlsx", "Score sheet", 7, 10, 11))
-            Assert.Equal({Application.StartupPath, Application.StartupPath}, File.ReadAllLines(Path.Combine(s.Folder, "opened")))
+            Assert.Equal({"Subproject|Mouse Auto ID|Mouse Number|Experiment|Date of birth|Genotype|Date of death|Date of first surgery", "|||||||"},
+                         Sheet("L-2_Ben.xlsx", "Score sheet", 6, 7, 8))
+            Assert.Equal({"Surgeon|Subproject|Mouse Auto ID|Mouse Number|Experiment|Date of birth|Genotype|Date of death|Date of first surgery", "||||||||"},
+                         Sheet("L-2.xlsx", "Score sheet", 6, 7, 9))
+            Assert.Equal(Enumerable.Repeat(Application.StartupPath, 4), File.ReadAllLines(Path.Combine(s.Folder, "opened")))
         End Using
     End Sub
 
