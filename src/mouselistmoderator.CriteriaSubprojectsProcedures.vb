@@ -135,8 +135,6 @@ Partial Public Class mouselistmoderator
         End If
     End Sub
     Private Sub DGSubproject_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGSubproject.CellMouseDown 'Right/left-click to get info about chosen subproject
-        Dim dt As New DataTable
-        Dim dt2 As New DataTable
         If e.RowIndex >= 0 Then
             Me.DGSubproject.CurrentCell = Me.DGSubproject(e.ColumnIndex, e.RowIndex)
             With DGSubproject
@@ -226,7 +224,6 @@ Partial Public Class mouselistmoderator
         End If
     End Sub
     Private Sub DGAnalgesiasAll_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGAnalgesiasAll.CellMouseDown 'Right/left-click to get info about chosen analgesia
-        Dim dt As New DataTable
         If e.RowIndex >= 0 Then
             Me.DGAnalgesiasAll.CurrentCell = Me.DGAnalgesiasAll(e.ColumnIndex, e.RowIndex)
             With DGAnalgesiasAll
@@ -246,7 +243,6 @@ Partial Public Class mouselistmoderator
         End If
     End Sub
     Private Sub DGAnasthesiasAll_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGAnasthesiasAll.CellMouseDown 'Right/left-click to get info about chosen anasthesia
-        Dim dt As New DataTable
         If e.RowIndex >= 0 Then
             Me.DGAnasthesiasAll.CurrentCell = Me.DGAnasthesiasAll(e.ColumnIndex, e.RowIndex)
             With DGAnasthesiasAll
@@ -424,7 +420,6 @@ Partial Public Class mouselistmoderator
         End If
     End Sub
     Private Sub DGGenotypesAll_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGGenotypesAll.CellMouseDown 'Right/left-click to get info about chosen genptype
-        Dim dt As New DataTable
         If e.RowIndex >= 0 Then
             Me.DGGenotypesAll.CurrentCell = Me.DGGenotypesAll(e.ColumnIndex, e.RowIndex)
             With DGGenotypesAll

@@ -150,23 +150,19 @@ Partial Public Class mouselistmoderator
     End Sub
 
     Private Function GenRep(LicID As Integer)
-        Dim GenRepDT As New DataTable
         ' This is an inner join on termination, so only mice with a matching termination row
         ' appear, and only if they are signed.
         Return ReadDB("select mouse.signature, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, subproject.subproject, mouse.dateOfDeath, termination.termination from mouse JOIN genotype JOIN subproject JOIN license JOIN termination ON mouse.genotype_id = genotype.id And mouse.subproject_id = subproject.id And subproject.license_id = license.id And mouse.termination_id = termination.id WHERE license.id = " & LicID & " And mouse.signature Is Not NULL order by subproject.subproject")
     End Function
     Private Function GenRepMiceUser(LicID As Integer, UsID As Integer)
-        Dim GenRepMiceUsDT As New DataTable
         ' The LEFT JOIN keeps mice that have no termination entry, and their termination column is
         ' null.
         Return ReadDB("SELECT subproject.subproject, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, mouse.dateOfDeath, termination.termination FROM mouse JOIN subproject JOIN license JOIN genotype JOIN user ON mouse.genotype_id = genotype.id AND mouse.subproject_id = subproject.id AND subproject.license_id = license.id AND mouse.user_id = user.id LEFT JOIN termination ON mouse.termination_id = termination.id WHERE mouse.user_id = " & UsID & " AND license.id = " & LicID)
     End Function
     Private Function GenRepMiceLic(LicID As Integer)
-        Dim GenRepMiceLicDT As New DataTable
         Return ReadDB("SELECT user.name, subproject.subproject, mouse.mouseAutoID, mouse.mouseNumber, mouse.experiment, mouse.dateOfBirth, genotype.genotype, mouse.dateOfDeath, termination.termination FROM mouse JOIN subproject JOIN license JOIN genotype JOIN user ON mouse.genotype_id = genotype.id AND mouse.subproject_id = subproject.id AND subproject.license_id = license.id AND mouse.user_id = user.id LEFT JOIN termination ON mouse.termination_id = termination.id WHERE license.id = " & LicID & " ORDER BY user.name")
     End Function
     Private Function GenRepProcedures(LicID As Integer, MouseAutoID As Integer)
-        Dim GenRepProceduresDT As New DataTable
         ' Inner joins drop any procedure whose type lacks a matching anesthesia or analgesia row.
         Return ReadDB("SELECT anasthesiaType.anasthesia, procedureType.procedure, procedure.dateOfProcedure, procedure.antagonist, postsurgeryAnalgesia.analgesia, procedure.notes FROM procedure JOIN mouse JOIN procedureType JOIN anasthesiaType JOIN postsurgeryAnalgesia JOIN subproject JOIN license ON procedure.mouseAutoID_id = mouse.mouseAutoID And procedure.procedureType_id = procedureType.id And procedureType.anasthesiaType_id = anasthesiaType.id And procedureType.postsurgeryAnalgesia_id=postsurgeryAnalgesia.id AND mouse.subproject_id = subproject.id AND subproject.license_id = license.id WHERE license.id = " & LicID & " AND mouse.mouseAutoID = " & MouseAutoID & " ORDER BY procedure.dateOfProcedure")
     End Function
@@ -277,7 +273,6 @@ Partial Public Class mouselistmoderator
         Return GenScoreSheetMiceUserDT
     End Function
     Private Function GenRepSS(LicID As Integer, MouseAutoID As Integer)
-        Dim GenRepSSDT As New DataTable
         ' Scores are returned in date order for the score sheet.
         Return ReadDB("SELECT mouseScore.date, mouseScore.motoricScore, mouseScore.incontinence, mouseScore.behavior, mouseScore.weight from mouseScore JOIN mouse JOIN subproject JOIN license ON mouseScore.mouseAutoID_id = mouse.mouseAutoID AND mouse.subproject_id = subproject.id AND subproject.license_id = license.id WHERE license.id = " & LicID & " AND mouse.mouseAutoID = " & MouseAutoID & " ORDER BY mouseScore.date")
     End Function
